@@ -69,7 +69,7 @@ Public Class frmLogin
     End Sub
 
     Private Sub BTNCreateAccount_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNCreateAccount.Click
-        System.Diagnostics.Process.Start(My.Resources.strSignupURL)
+        core.openURL(My.Resources.strSignupURL)
     End Sub
 
     ''' <summary>
@@ -88,7 +88,7 @@ Public Class frmLogin
 
         ' The registry marker makes the welcome page open only on the first run.
         If (core.regRead("seenOpen") Is Nothing) Then
-            System.Diagnostics.Process.Start(My.Resources.strWelcomeURL)
+            core.openURL(My.Resources.strWelcomeURL)
             core.regWrite("seenOpen", "1")
         End If
 
@@ -127,12 +127,12 @@ Public Class frmLogin
             Exit Sub
         ElseIf (uStatus = ChubCay.updateStatus.UpdateAvailable) Then
             If (TopMostMessageBox.Show("Your copy of Freeport VM is out of date, but may still be used for now.  Would you like to download an update now?", core.appName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes) Then
-                System.Diagnostics.Process.Start(My.Resources.strDownloadURL)
+                core.openURL(My.Resources.strDownloadURL)
                 Application.Exit()
             End If
         ElseIf (uStatus = ChubCay.updateStatus.UpdateRequired) Then
             If (TopMostMessageBox.Show("Your copy of Freeport VM is out of date and cannot be used.  Would you like to download an update now?", core.appName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes) Then
-                System.Diagnostics.Process.Start(My.Resources.strDownloadURL)
+                core.openURL(My.Resources.strDownloadURL)
             End If
             ' An update is required here, so the app exits whichever button is pressed.
             Application.Exit()
@@ -200,11 +200,11 @@ Public Class frmLogin
     End Sub
 
     Private Sub LNKForgotPWD_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNKForgotPWD.LinkClicked
-        System.Diagnostics.Process.Start(My.Resources.strRecoverPasswordURL)
+        core.openURL(My.Resources.strRecoverPasswordURL)
     End Sub
 
     Private Sub LNKAdmin_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LNKAdmin.LinkClicked
-        System.Diagnostics.Process.Start(My.Resources.strAdminPage)
+        core.openURL(My.Resources.strAdminPage)
     End Sub
 
     Private Sub BTNUseFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNUseFile.Click
