@@ -136,6 +136,8 @@ Public Class frmImportContacts
         ' is forced to Boolean first if unset.
         If DGV.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is Nothing Then
             e.CellStyle.BackColor = Color.Red
+            ' Under Mono, setting the value again repaints the row, which formats it again, without end.
+            If False.Equals(DGV.Rows(e.RowIndex).Cells(DGVColChecked.Name).Value) Then Exit Sub
             If DGV.Rows(e.RowIndex).Cells(DGVColChecked.Name).ValueType Is GetType(Boolean) Then
                 DGV.Rows(e.RowIndex).Cells(DGVColChecked.Name).Value = False
             Else

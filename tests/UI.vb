@@ -101,11 +101,10 @@ Public Class UI
     Private Sub robot_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles robot.Tick
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not f.IsDisposed)
         If dialog Is Nothing Then Return
-        If seen.Add(dialog) Then
-            Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-            Said.Add(If(text Is Nothing, dialog.Text, CStr(text.GetValue(dialog))))
-        End If
-        If answers.Count = 0 OrElse (DateTime.Now - lastAnswer).TotalMilliseconds < 300 Then Return
+        Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        If seen.Add(dialog) AndAlso text IsNot Nothing Then Said.Add(CStr(text.GetValue(dialog)))
+        ' A dialog with a disabled button is still busy.
+        If answers.Count = 0 OrElse (DateTime.Now - lastAnswer).TotalMilliseconds < 300 OrElse dialog.Controls.OfType(Of Button).Any(Function(b) Not b.Enabled) Then Return
         lastAnswer = DateTime.Now
         dialog.BeginInvoke(answers.Dequeue(), dialog)
     End Sub
@@ -142,8 +141,27 @@ Public Class UI
     ''' </summary>
     Public Sub Record(ByVal core As FreeportCore)
         core.fCapture.BTNRecord.PerformClick()
-        Wait(300)
+        Wait(1000)
         core.fCapture.BTNStop.PerformClick()
         core.fCapture.BTNNext.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' From the play window to the recipients window, with only these contacts at the service.
+    ''' </summary>
+    Public Function ShowRecipients(ByVal core As FreeportCore, ByVal ParamArray contacts As String()) As frmRecipients
+        For Each c As ChubCay.Contact In core.svcGetContacts()
+            core.svcRemoveContact(c.firstName & " " & c.lastName, c.email)
+        Next
+        For Each c As String In contacts
+            Dim f As String() = c.Split(","c)
+            core.svcAddContact(f(0), f(1), f(2))
+        Next
+        core.fPlay.BTNNext.PerformClick()
+        Return core.fRecipients
+    End Function
+
+    Public Shared Function Names(ByVal recipients As frmRecipients) As String()
+        Return recipients.DGVAddresses.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(recipients.DGVColName.Name).Value)).ToArray()
+    End Function
 End Class
