@@ -234,7 +234,7 @@ Public Class frmUpload
 
                     ' Integer division by 1000 gives whole kilobytes, and the second division
                     ' gives MB with decimals. For example, 1234567 bytes shows as 1.234.
-                    params = New Object() {LBLProgress, ((uploadedBytes \ 1000 / 1000).ToString & " / " & (fs.Length \ 1000 / 1000).ToString & "MB")}
+                    params = New Object() {LBLProgress, (((uploadedBytes \ 1000) / 1000).ToString & " / " & ((fs.Length \ 1000) / 1000).ToString & "MB")}
                     Me.Invoke(diUpdateControlText, params)
 
                     ' The speed is refreshed only after more than 3 seconds have passed. For

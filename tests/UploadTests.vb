@@ -43,7 +43,7 @@ Public Class UploadTests
         Pump(Function() upload.BTNDone.Enabled)
         Assert.Equal({"The file has been uploaded successfully"}, Said)
         Assert.Equal(recording.Length, upload.pbUpload.Value)
-        Assert.EndsWith("MB", upload.LBLProgress.Text)
+        Assert.Equal(String.Format("{0} / {0}MB", (recording.Length \ 1000) / 1000), upload.LBLProgress.Text)
         Assert.Equal("Freeport VM", upload.Text)
 
         Dim held As Tuple(Of String, Byte()) = Uploaded(subject)
