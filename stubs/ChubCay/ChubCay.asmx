@@ -1,1 +1,2 @@
+<%-- Stand-in for the ChubCay web service: see ChubCayService.vb. --%>
 <%@ WebService Language="VB" Class="ChubCayStub.ChubCayService, ChubCayHost" %>
