@@ -129,6 +129,7 @@ Public Class frmLogin
             If (TopMostMessageBox.Show("Your copy of Freeport VM is out of date, but may still be used for now.  Would you like to download an update now?", core.appName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes) Then
                 core.openURL(My.Resources.strDownloadURL)
                 Application.Exit()
+                Exit Sub
             End If
         ElseIf (uStatus = ChubCay.updateStatus.UpdateRequired) Then
             If (TopMostMessageBox.Show("Your copy of Freeport VM is out of date and cannot be used.  Would you like to download an update now?", core.appName, MessageBoxButtons.YesNo) = Windows.Forms.DialogResult.Yes) Then
@@ -136,6 +137,7 @@ Public Class frmLogin
             End If
             ' An update is required here, so the app exits whichever button is pressed.
             Application.Exit()
+            Exit Sub
         End If
 
         aryParams(0) = "FreePort VM: Ready"

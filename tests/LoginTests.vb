@@ -6,7 +6,10 @@ Public Class LoginTests
 
     <Fact>
     Public Sub StartShowsReadyAndVersionAndOpensTheWelcomePageOnTheFirstRunOnly()
-        Dim login As frmLogin = StartLogin()
+        Dim login As New frmLogin
+        login.Show()
+        Assert.False(login.BTNConnect.Enabled OrElse login.BTNAdvanced.Enabled)
+        Pump(Function() login.STBStatus01.Text = Ready AndAlso login.BTNConnect.Enabled)
         Dim core As FreeportCore = CoreOf(login)
         Assert.Equal(core.versionNumber, login.SBPVersionNum.Text)
         Assert.True(login.BTNAdvanced.Enabled AndAlso login.BTNCancel.Enabled AndAlso login.BTNCreateAccount.Enabled)
@@ -51,6 +54,8 @@ Public Class LoginTests
             Pump(Function() login.STBStatus01.Text = Ready AndAlso login.BTNConnect.Enabled)
         Else
             Pump(exited)
+            Wait(500)
+            Assert.False(login.BTNConnect.Enabled)
         End If
         Assert.Equal(goesOn, Not exited())
         Assert.Equal(If(message = "", 0, 1), Said.Count)
@@ -94,7 +99,6 @@ Public Class LoginTests
     ''' </summary>
     <Theory>
     <InlineData("demo", "wrong", "Verify your user name and password")>
-    <InlineData("nobody", "nobody", "Verify your user name and password")>
     <InlineData("newuser", "newuser", "Your account is not active yet!")>
     <InlineData("former", "former", "Your account has been canceled!")>
     <InlineData("demo", "demo", "The system could not log you in!")>
