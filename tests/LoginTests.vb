@@ -6,7 +6,7 @@ Public Class LoginTests
 
     <Fact>
     Public Sub StartShowsReadyAndVersionAndOpensTheWelcomePageOnTheFirstRunOnly()
-        Dim login As New frmLogin
+        Dim login As frmLogin = NewLogin()
         login.Show()
         Assert.False(login.BTNConnect.Enabled OrElse login.BTNAdvanced.Enabled)
         Pump(Function() login.STBStatus01.Text = Ready AndAlso login.BTNConnect.Enabled)
@@ -47,7 +47,7 @@ Public Class LoginTests
         End If
         Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Freeport VM").SetValue("seenOpen", "1")
         If answer <> "" Then Me.Answer(answer)
-        Dim login As New frmLogin
+        Dim login As frmLogin = NewLogin()
         Dim exited As Func(Of Boolean) = Function() Not Application.OpenForms.Cast(Of Form).Contains(login)
         login.Show()
         If goesOn Then

@@ -25,6 +25,7 @@ Public Class UI
     Private ReadOnly seen As New HashSet(Of Form)
     Private WithEvents robot As New Timer With {.Interval = 50}
     Private lastAnswer As DateTime
+    Private ReadOnly logins As New List(Of frmLogin)
     Private ReadOnly serviceSettings As String = File.ReadAllText(Path.Combine(ServiceData, "service.txt"))
 
     Public Sub New()
@@ -42,6 +43,15 @@ Public Class UI
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         robot.Stop()
+        For Each login As frmLogin In logins
+            Dim core As FreeportCore = CoreOf(login)
+            If core IsNot Nothing Then
+                For Each f As Form In New Form() {core.fAdvanced, core.fCapture, core.fPlay, core.fRecipients, core.fUpload}
+                    f.Dispose()
+                Next
+            End If
+            login.Dispose()
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
             f.Dispose()
         Next
@@ -113,10 +123,18 @@ Public Class UI
     ''' Opens the login window as the program does and waits until it is ready.
     ''' </summary>
     Public Function StartLogin() As frmLogin
-        Dim login As New frmLogin
+        Dim login As frmLogin = NewLogin()
         login.Show()
         Pump(Function() login.STBStatus01.Text = Ready AndAlso login.BTNConnect.Enabled)
         Return login
+    End Function
+
+    ''' <summary>
+    ''' A login window, as the program creates it, that the test closes with all its windows.
+    ''' </summary>
+    Public Function NewLogin() As frmLogin
+        logins.Add(New frmLogin)
+        Return logins.Last
     End Function
 
     Public Shared Function CoreOf(ByVal login As frmLogin) As FreeportCore
