@@ -16,7 +16,7 @@ for _ in $(seq 100); do (echo > /dev/tcp/127.0.0.1/8087) 2>/dev/null && break; s
 runner="$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 home=$(mktemp -d)   # a fresh ~/.mono/registry for the tests
 cp stubs/ChubCay/App_Data/service.txt "$home/"   # the tests change the service's settings for a while
-HOME=$home timeout 900 mono "$runner" tests/bin/Debug/net48/Freeport2.Tests.dll -parallel none -noshadow | tee "$home/out"
+HOME=$home timeout 900 mono "$runner" tests/bin/Debug/net48/Freeport2.Tests.dll -parallel none -noshadow -verbose | tee "$home/out"
 rc=${PIPESTATUS[0]}
 kill "${started[@]}" 2>/dev/null
 cp "$home/service.txt" stubs/ChubCay/App_Data/
