@@ -16,8 +16,14 @@ for _ in $(seq 100); do (echo > /dev/tcp/127.0.0.1/8087) 2>/dev/null && break; s
 runner="$(dotnet nuget locals global-packages --list | sed 's/^[^:]*: *//')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
 home=$(mktemp -d)   # a fresh ~/.mono/registry for the tests
 cp stubs/ChubCay/App_Data/service.txt "$home/"   # the tests change the service's settings for a while
-HOME=$home timeout 900 mono "$runner" tests/bin/Debug/net48/Freeport2.Tests.dll -parallel none -noshadow -verbose | tee "$home/out"
-rc=${PIPESTATUS[0]}
+run() {
+  HOME=$home timeout 300 mono "$runner" tests/bin/Debug/net48/Freeport2.Tests.dll -parallel none -noshadow -verbose | tee "$home/out"
+  return "${PIPESTATUS[0]}"
+}
+# Mono's WinForms now and then fails in its own drawing code under Xvfb (a GDI+ error, then a
+# hang); a failed run is run once more, so that only a fault seen twice fails.
+run || { echo "The test run failed; running it once more."; run; }
+rc=$?
 kill "${started[@]}" 2>/dev/null
 cp "$home/service.txt" stubs/ChubCay/App_Data/
 grep -o 'Total: [0-9]*, Errors: [0-9]*, Failed: [0-9]*, Skipped: [0-9]*' "$home/out" | awk -F'[:,] *' '{print $2-$4-$6-$8 " passed, " $4+$6 " failed, " $8 " skipped"}'

@@ -74,7 +74,10 @@ Public Class UI
         Dim deadline As DateTime = DateTime.Now.AddSeconds(seconds)
         While Not condition()
             Assert.True(DateTime.Now < deadline, "timed out; said: " & String.Join(" | ", Said) & "; forms: " & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & f.Visible & f.Modal)))
-            Application.DoEvents()
+            ' While a worker thread's dialog is up, it is answered from here and this thread does not
+            ' paint: Mono's drawing is not safe on two threads at once.
+            Dim dialog As Form = answerDialog()
+            If dialog Is Nothing OrElse Not dialog.InvokeRequired Then Application.DoEvents()
             Threading.Thread.Sleep(20)
         End While
     End Sub
@@ -109,15 +112,24 @@ Public Class UI
     End Sub
 
     Private Sub robot_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles robot.Tick
+        answerDialog()
+    End Sub
+
+    ''' <summary>
+    ''' Notes the text of the dialog on top, answers it when an answer waits, and returns it.
+    ''' </summary>
+    Private Function answerDialog() As Form
         Dim dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not f.IsDisposed)
-        If dialog Is Nothing Then Return
+        If dialog Is Nothing Then Return Nothing
         Dim text As FieldInfo = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         If seen.Add(dialog) AndAlso text IsNot Nothing Then Said.Add(CStr(text.GetValue(dialog)))
         ' A dialog with a disabled button is still busy.
-        If answers.Count = 0 OrElse (DateTime.Now - lastAnswer).TotalMilliseconds < 300 OrElse dialog.Controls.OfType(Of Button).Any(Function(b) Not b.Enabled) Then Return
-        lastAnswer = DateTime.Now
-        dialog.BeginInvoke(answers.Dequeue(), dialog)
-    End Sub
+        If answers.Count > 0 AndAlso (DateTime.Now - lastAnswer).TotalMilliseconds > 300 AndAlso dialog.Controls.OfType(Of Button).All(Function(b) b.Enabled) Then
+            lastAnswer = DateTime.Now
+            dialog.BeginInvoke(answers.Dequeue(), dialog)
+        End If
+        Return dialog
+    End Function
 
     ''' <summary>
     ''' Opens the login window as the program does and waits until it is ready.
