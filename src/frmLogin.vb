@@ -211,17 +211,23 @@ Public Class frmLogin
 
     Private Sub BTNUseFile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNUseFile.Click
         Dim lrLoginResult As ChubCay.loginResult
-        Dim ofdVideo As OpenFileDialog = New OpenFileDialog
+        ' A profile must be chosen in the Advanced dialog before any login.
+        If (Not core.isProfileValid) Then
+            MessageBox.Show("Please select a profile from the Advanced dialog", core.appName, MessageBoxButtons.OK, MessageBoxIcon.Information)
+            Exit Sub
+        End If
 
-        ofdVideo.CheckFileExists = True
-        ofdVideo.DefaultExt = "wmv"
-        ofdVideo.Filter = "Windows Media (*.wmv)|*.wmv"
+        Using ofdVideo As OpenFileDialog = New OpenFileDialog
+            ofdVideo.CheckFileExists = True
+            ofdVideo.DefaultExt = "wmv"
+            ofdVideo.Filter = "Windows Media (*.wmv)|*.wmv"
 
-        If ofdVideo.ShowDialog = DialogResult.Cancel Then Exit Sub
+            If ofdVideo.ShowDialog = DialogResult.Cancel Then Exit Sub
 
-        ' The two-argument File.Copy does not overwrite and throws if core.writeFile already
-        ' exists. The copy is made before the login, so it stays even if the login fails.
-        IO.File.Copy(ofdVideo.FileName, core.writeFile)
+            ' The copy replaces a core.writeFile left by an earlier attempt. It is made before the
+            ' login, so it stays even if the login fails.
+            IO.File.Copy(ofdVideo.FileName, core.writeFile, True)
+        End Using
 
         BTNConnect.Enabled = False
         If (Not CHKSaveInfo.Checked) Then

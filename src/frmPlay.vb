@@ -77,6 +77,11 @@ Public Class frmPlay
 
     End Sub
 
+    Private Sub frmPlay_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        ' The event is static, so it would keep this form alive and call it after disposal.
+        RemoveHandler SystemEvents.SessionSwitch, AddressOf Me.evhSysSessionSwitch
+    End Sub
+
     ''' <summary>
     ''' If the video player is playing or paused, then stop it, then close it.
     ''' </summary>

@@ -205,7 +205,7 @@ Public Class frmRecipients
 
 
     Private Sub BTNImportFromOutlook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BTNImportFromOutlook.Click
-        Dim dlgImportFromOutlook As New frmImportContacts
+        Dim dlgImportFromOutlook As frmImportContacts
         dlgImportFromOutlook = New frmImportContacts
         dlgImportFromOutlook.setup(core)
         dlgImportFromOutlook.ShowDialog()
@@ -213,6 +213,7 @@ Public Class frmRecipients
             '--refresh the contact list
             buildContactList(core.svcGetContacts)
         End If
+        dlgImportFromOutlook.Dispose()
     End Sub
 
     Private Sub DGVAddresses_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -178,7 +178,8 @@ Public Class frmUpload
             ' resumed upload keeps the range it had before.
             params = New Object() {0, fs.Length}
             Me.Invoke(diSetupProgressBar, params)
-            If Not core.svcFileUploadStart(core.writeFileName, DateTime.Now, TBXSubject.Text, TBXMessage.Text, recipients) Then
+            ' The texts are read on the form's thread, as every control is.
+            If Not core.svcFileUploadStart(core.writeFileName, DateTime.Now, Me.Invoke(New Func(Of String)(Function() TBXSubject.Text)), Me.Invoke(New Func(Of String)(Function() TBXMessage.Text)), recipients) Then
                 MessageBox.Show("Failed to begin upload")
                 fs.Close()
                 Me.Invoke(diEnableButtons)
@@ -190,7 +191,8 @@ Public Class frmUpload
             End If
         End If
 
-        Dim bytesLastTime As Integer = 0
+        ' The speed counts from the bytes already sent, which a resumed upload starts at.
+        Dim bytesLastTime As Integer = uploadedBytes - newBytes
         Dim timeLastTime As DateTime = DateTime.Now
 
         Try
@@ -257,11 +259,15 @@ Public Class frmUpload
             End While
         Catch e As Exception
             MessageBox.Show(e.ToString)
+            ' The upload is incomplete, so it can be resumed as after a failed piece.
+            fs.Close()
+            Me.Invoke(diUpdateControlText, BTNUpload, "Resume")
+            Me.Invoke(diEnableButtons)
+            Exit Sub
         End Try
         fs.Close()
 
-        ' This runs both when the loop ends normally and after an exception caught above. Done is
-        ' enabled either way.
+        ' This runs only when the whole file was sent. Done is enabled whatever the service says.
         If Not core.svcFileUploadStop() Then
             'something bad happened
             MessageBox.Show("An error occurred while terminating the upload", core.appName)

@@ -167,11 +167,13 @@ Public Class UI
     End Function
 
     ''' <summary>
-    ''' Records a few blocks in the capture window and goes on to the play window.
+    ''' Records a few blocks (at least length bytes) in the capture window and goes on to the play
+    ''' window.
     ''' </summary>
-    Public Sub Record(ByVal core As FreeportCore)
+    Public Sub Record(ByVal core As FreeportCore, Optional ByVal length As Long = 0)
         core.fCapture.BTNRecord.PerformClick()
         Wait(1000)
+        Pump(Function() New FileInfo(core.writeFile).Length >= length)
         core.fCapture.BTNStop.PerformClick()
         core.fCapture.BTNNext.PerformClick()
     End Sub
