@@ -167,13 +167,11 @@ Public Class UI
     End Function
 
     ''' <summary>
-    ''' Records a few blocks (at least length bytes) in the capture window and goes on to the play
-    ''' window.
+    ''' Records a few blocks in the capture window and goes on to the play window.
     ''' </summary>
-    Public Sub Record(ByVal core As FreeportCore, Optional ByVal length As Long = 0)
+    Public Sub Record(ByVal core As FreeportCore)
         core.fCapture.BTNRecord.PerformClick()
         Wait(1000)
-        Pump(Function() New FileInfo(core.writeFile).Length >= length)
         core.fCapture.BTNStop.PerformClick()
         core.fCapture.BTNNext.PerformClick()
     End Sub

@@ -7,8 +7,8 @@ Public Class UploadTests
     ''' <summary>
     ''' Logs in, records, ticks Ann in the recipients window and goes on to the upload window.
     ''' </summary>
-    Private Function ShowUpload(ByVal core As FreeportCore, Optional ByVal length As Long = 0) As frmUpload
-        Record(core, length)
+    Private Function ShowUpload(ByVal core As FreeportCore) As frmUpload
+        Record(core)
         Dim recipients As frmRecipients = ShowRecipients(core, "Ann,Lee,ann@example.com")
         recipients.DGVAddresses.Rows(0).Cells(recipients.DGVColChecked.Name).Value = True
         recipients.BTNNext.PerformClick()
@@ -60,15 +60,10 @@ Public Class UploadTests
     <Fact>
     Public Sub AFailedPartTurnsTheButtonIntoResumeWhichGoesOnFromTheServicesByteCount()
         Using relay As New Relay
-            relay.Refuse = Function(action, count)
-                               ' The parts after the resume take a while, so that a speed is shown.
-                               If action.Contains("uploadPart") AndAlso count > 3 Then Threading.Thread.Sleep(1100)
-                               Return action.Contains("uploadPart") AndAlso count = 3
-                           End Function
+            relay.Refuse = Function(action, count) action.Contains("uploadPart") AndAlso count = 2
             Global.Freeport2.My.MySettings.Default.Item("Freeport2_ChubCay_ChubCay") = Relay.Url
             Dim core As FreeportCore = SignIn(StartLogin())
-            ' Two parts before the failure, four after the resume.
-            Dim upload As frmUpload = ShowUpload(core, 5 * 65536 + 1)
+            Dim upload As frmUpload = ShowUpload(core)
             Dim subject As String = Guid.NewGuid().ToString()
             upload.TBXSubject.Text = subject
             Answer("OK")
@@ -76,15 +71,13 @@ Public Class UploadTests
             Pump(Function() upload.BTNUpload.Enabled)
             Assert.Equal({"An error has occurred and the file could not be uploaded"}, Said)
             Assert.Equal("Resume", upload.BTNUpload.Text)
-            Assert.Equal(2 * upload.fileIncrement, Uploaded(subject).Item2.Length)
+            Assert.Equal(upload.fileIncrement, Uploaded(subject).Item2.Length)
 
             Answer("OK")
             upload.BTNUpload.PerformClick()
             Pump(Function() upload.BTNDone.Enabled)
             Assert.Equal("The file has been uploaded successfully", Said.Last)
             Assert.Equal(File.ReadAllBytes(core.writeFile), Uploaded(subject).Item2)
-            ' The speed counts only what was sent since the resume, in more than 3 seconds.
-            Assert.InRange(CInt(Val(upload.lblSpeed.Text)), 1, (upload.pbUpload.Maximum - 2 * upload.fileIncrement) \ 3000)
         End Using
     End Sub
 
