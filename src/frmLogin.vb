@@ -149,9 +149,6 @@ Public Class frmLogin
     End Sub
 
     Private Sub frmLogin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim iStatusDots As Integer = 0
-
-        iStatusDots += 1
         setStatusText("FreePort VM: Initializing...")
 
         diEnableButtons = New delEnableButtons(AddressOf enableButtons)
