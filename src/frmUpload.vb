@@ -148,8 +148,6 @@ Public Class frmUpload
             Throw New ArgumentException("parameter must be a boolean!")
         End If
 
-        Dim title As String = Me.Text
-
         Dim fs As New IO.FileStream(core.writeFile, IO.FileMode.Open)
 
         Dim uploadedBytes As Int32
