@@ -141,9 +141,9 @@ Public Class frmUpload
     ''' A False state starts a new upload from byte 0.
     ''' </summary>
     Private Sub performUpload(ByVal state As Object)
-        Dim isUploading As Boolean
+        Dim isResuming As Boolean
         If TypeOf state Is Boolean Then
-            isUploading = CBool(state)
+            isResuming = CBool(state)
         Else
             Throw New ArgumentException("parameter must be a boolean!")
         End If
@@ -151,7 +151,7 @@ Public Class frmUpload
         Dim fs As New IO.FileStream(core.writeFile, IO.FileMode.Open)
 
         Dim uploadedBytes As Int32
-        If isUploading Then
+        If isResuming Then
             ' This resets the title bar so the percentage left over from the failed attempt
             ' disappears.
             Me.Invoke(diUpdateControlText, Me, _title)
@@ -171,7 +171,7 @@ Public Class frmUpload
         Dim params() As Object
 
         'first, inform the server of what we're gonna do
-        If Not isUploading Then
+        If Not isResuming Then
             ' The progress bar range is 0 to the file length. It is only set on a new upload, so a
             ' resumed upload keeps the range it had before.
             params = New Object() {0, fs.Length}
