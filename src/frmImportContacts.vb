@@ -1,5 +1,3 @@
-Imports System.Collections.Specialized
-
 Public Class frmImportContacts
 
     Public Sub New()
@@ -57,11 +55,6 @@ Public Class frmImportContacts
                     ' Entries that are not a ContactItem raise InvalidCastException on this
                     ' assignment and are skipped.
                     item = items.Item(i)
-
-                    Dim emails As StringCollection = New StringCollection
-                    Dim row As DataGridViewRow = New DataGridViewRow
-
-                    If item.Email1Address IsNot Nothing Then emails.Add(item.Email1Address)
 
                     ' Only SMTP addresses are listed; contacts with any other address type never
                     ' get a row.
