@@ -21,8 +21,9 @@ run() {
   return "${PIPESTATUS[0]}"
 }
 # Mono's WinForms now and then fails in its own drawing code under Xvfb (a GDI+ error, then a
-# hang); a failed run is run once more, so that only a fault seen twice fails.
-run || { echo "The test run failed; running it once more."; run; }
+# hang, or a crash); a failed run is run once more, from the service's own settings, so that only
+# a fault seen twice fails.
+run || { echo "The test run failed; running it once more."; cp "$home/service.txt" stubs/ChubCay/App_Data/; run; }
 rc=$?
 kill "${started[@]}" 2>/dev/null
 cp "$home/service.txt" stubs/ChubCay/App_Data/
