@@ -1,5 +1,5 @@
 ''' <summary>
-''' The login window: start, version check, Advanced dialog, login, links and Exit (jobs 1 to 6).
+''' The login window: start, version check, Advanced dialog, login, links and Exit.
 ''' </summary>
 Public Class LoginTests
     Inherits UI

@@ -1,6 +1,5 @@
 ''' <summary>
-''' The recipients window: contacts from the service, Add, Edit, Remove and Import from Outlook
-''' (jobs 9, 10 and 11).
+''' The recipients window: contacts from the service, Add, Edit, Remove and Import from Outlook.
 ''' </summary>
 Public Class RecipientsTests
     Inherits UI

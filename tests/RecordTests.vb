@@ -1,5 +1,5 @@
 ''' <summary>
-''' The capture and play windows (jobs 7 and 8).
+''' The capture and play windows.
 ''' </summary>
 Public Class RecordTests
     Inherits UI

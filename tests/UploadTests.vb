@@ -1,5 +1,5 @@
 ''' <summary>
-''' The upload window and closing a window mid-way (jobs 12 and 13).
+''' The upload window and closing a window mid-way.
 ''' </summary>
 Public Class UploadTests
     Inherits UI
